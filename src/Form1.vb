@@ -287,6 +287,14 @@ Partial Friend Class Form1
 		LhaBeforeOpt2 = 2
 	End Sub
 	
+	Private Sub Combo1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+		LhaBeforeOpt1 = Combo1.SelectedIndex
+	End Sub
+	
+	Private Sub Combo2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+		LhaBeforeOpt2 = Combo2.SelectedIndex
+	End Sub
+	
 	Private Sub PressUnPressMain()
 		
 		Dim FileName As String
