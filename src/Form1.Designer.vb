@@ -168,7 +168,7 @@ Partial Class Form1
 		'MenuItem13
 		'
 		Me.MenuItem13.Index = 3
-		Me.MenuItem13.Text = "-"
+		Me.MenuItem13.Text = "全て除去(&A)"
 		'
 		'MenuItem12
 		'
@@ -187,7 +187,7 @@ Partial Class Form1
 		'MenuItem10
 		'
 		Me.MenuItem10.Index = 0
-		Me.MenuItem10.Text = "全て除去(&R)"
+		Me.MenuItem10.Text = "ユーザ登録(&U)"
 		'
 		'MenuItem9
 		'
@@ -205,7 +205,7 @@ Partial Class Form1
 		Me.Combo2.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Combo2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
 		Me.Combo2.ForeColor = System.Drawing.Color.Black
-		Me.Combo2.Location = New System.Drawing.Point(376, 22)
+		Me.Combo2.Location = New System.Drawing.Point(8, 432)
 		Me.Combo2.Name = "Combo2"
 		Me.Combo2.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Combo2.Size = New System.Drawing.Size(160, 23)
@@ -218,7 +218,7 @@ Partial Class Form1
 		Me.Combo1.Cursor = System.Windows.Forms.Cursors.Default
 		Me.Combo1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
 		Me.Combo1.ForeColor = System.Drawing.Color.Black
-		Me.Combo1.Location = New System.Drawing.Point(536, 22)
+		Me.Combo1.Location = New System.Drawing.Point(176, 432)
 		Me.Combo1.Name = "Combo1"
 		Me.Combo1.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Combo1.Size = New System.Drawing.Size(112, 23)
@@ -235,6 +235,7 @@ Partial Class Form1
 		Me.ComboBox1.Cursor = System.Windows.Forms.Cursors.Default
 		Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
 		Me.ComboBox1.Enabled = False
+		Me.ComboBox1.Items.AddRange(New Object() {"1.00MB", "1.44MB(フロッピーディスク)", "2.00MB", "128MB(MOディスク)", "320MB(MOディスク)", "640MB(MOディスク)", "650MB(CD-R)", "700MB(CD-R)"})
 		Me.ComboBox1.ForeColor = System.Drawing.Color.Black
 		Me.ComboBox1.Location = New System.Drawing.Point(376, 24)
 		Me.ComboBox1.Name = "ComboBox1"
@@ -248,7 +249,7 @@ Partial Class Form1
 		Me.CheckBox1.Cursor = System.Windows.Forms.Cursors.Default
 		Me.CheckBox1.Enabled = False
 		Me.CheckBox1.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.CheckBox1.Location = New System.Drawing.Point(104, 20)
+		Me.CheckBox1.Location = New System.Drawing.Point(504, 20)
 		Me.CheckBox1.Name = "CheckBox1"
 		Me.CheckBox1.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.CheckBox1.Size = New System.Drawing.Size(104, 32)
@@ -297,6 +298,7 @@ Partial Class Form1
 		'
 		'ListView1
 		'
+		Me.ListView1.ContextMenu = Me.ContextMenu1
 		Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader2, Me.ColumnHeader3})
 		Me.ListView1.Cursor = System.Windows.Forms.Cursors.Default
 		Me.ListView1.Dock = System.Windows.Forms.DockStyle.Fill
@@ -338,7 +340,7 @@ Partial Class Form1
 		'
 		Me.Button1.BackColor = System.Drawing.Color.Cyan
 		Me.Button1.Cursor = System.Windows.Forms.Cursors.Default
-		Me.Button1.Location = New System.Drawing.Point(608, 440)
+		Me.Button1.Location = New System.Drawing.Point(600, 432)
 		Me.Button1.Name = "Button1"
 		Me.Button1.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.Button1.Size = New System.Drawing.Size(72, 24)
@@ -363,7 +365,7 @@ Partial Class Form1
 		'MenuItem1
 		'
 		Me.MenuItem1.Index = 0
-		Me.MenuItem1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem6, Me.MenuItem3, Me.MenuItem2})
+		Me.MenuItem1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem4, Me.MenuItem5, Me.MenuItem6, Me.MenuItem3, Me.MenuItem2})
 		Me.MenuItem1.Text = "設定(&F)"
 		'
 		'GroupBox1
@@ -384,7 +386,7 @@ Partial Class Form1
 		Me.AllowDrop = True
 		Me.AutoScaleBaseSize = New System.Drawing.Size(5, 12)
 		Me.BackColor = System.Drawing.SystemColors.Control
-		Me.ClientSize = New System.Drawing.Size(688, 458)
+		Me.ClientSize = New System.Drawing.Size(688, 488)
 		Me.Controls.Add(Me.Label2)
 		Me.Controls.Add(Me.GroupBox2)
 		Me.Controls.Add(Me.ComboBox1)
@@ -402,6 +404,7 @@ Partial Class Form1
 		Me.Icon = CType(resources.GetObject("$Icon"), System.Drawing.Icon)
 		Me.Location = New System.Drawing.Point(3, 22)
 		Me.MaximizeBox = False
+		Me.Menu = Me.MainMenu1
 		Me.MinimizeBox = False
 		Me.Name = "Form1"
 		Me.RightToLeft = System.Windows.Forms.RightToLeft.No

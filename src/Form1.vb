@@ -164,13 +164,13 @@ Partial Friend Class Form1
 		
 		ArchiveFileName = Getpbsl(FileName)
 		
-		' Combined mode sends output to TempPress.lzh. Because FileName is ByRef, the caller's
-		' variable is overwritten as well.
+		' Combined mode sends output to TempPress.lzh in the current folder, with FileName still
+		' the base folder.
 		If RadioButton2.Checked = True Then
 			
-			FileName = System.Environment.CurrentDirectory & "\TempPress"
-			tmpCommand = "a -d1 -y1 " & LhaOption & """" & FileName & ".lzh" & """" & " " & """" & FileName & ArchiveFileName & """" & " *.*"
-			Call Lhacmp(tmpCommand, FileName & ".lzh")
+			TmpFileName = System.Environment.CurrentDirectory & "\TempPress"
+			tmpCommand = "a -d1 -y1 " & LhaOption & """" & TmpFileName & ".lzh" & """" & " " & """" & FileName & ArchiveFileName & """" & " *.*"
+			Call Lhacmp(tmpCommand, TmpFileName & ".lzh")
 			
 		Else
 			
@@ -491,8 +491,9 @@ Partial Friend Class Form1
 		Next 
 		
 		' After the loop, i is the index of the last part. When the size is an exact multiple of
-		' FileSizeMax, this part is written with zero length and is still listed.
-		outputText = DestFile & Trim(Str(i)) & ".bix"
+		' FileSizeMax, this part is written with zero length and is still listed. DelExt names it
+		' as Merge.bat does even when the loop never ran.
+		outputText = DelExt(DestFile) & Trim(Str(i)) & ".bix"
 		Writer = New System.IO.FileStream(outputText, System.IO.FileMode.Create)
 		retevances = Reader.Read(Contents, 0, FileSize Mod FileSizeMax)
 		Writer.Write(Contents, 0, FileSize Mod FileSizeMax)
@@ -557,8 +558,8 @@ Partial Friend Class Form1
 			
 			PrintLine(Filenumber, "")
 			
-			' The note is added only when GetExt returns exactly "LZH".
-			If GetExt(ZapsouceFile) = "LZH" Then
+			' The note is added only for an .lzh source, such as TempPress.lzh.
+			If UCase(GetExt(ZapsouceFile)) = ".LZH" Then
 				PrintLine(Filenumber, "ファイルはLZH形式で圧縮されていますのでLZH解凍ツールで解凍をおこなってください。")
 			End If
 			
