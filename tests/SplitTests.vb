@@ -1,0 +1,76 @@
+Public Class SplitTests
+	Inherits ProgramTest
+
+	Private Const MiB As Integer = 1048576
+
+	''' <summary>A mode, 1.00MB unless no size is chosen, 説明文の作成 checked, then 実行.</summary>
+	Private Sub SplitOn(ByVal mode As RadioButton, ByVal sized As Boolean, ByVal ParamArray paths() As String)
+		Drop(paths)
+		mode.Checked = True
+		If sized Then Form.ComboBox1.SelectedIndex = 0
+		Form.CheckBox1.Checked = True
+		Form.Button1.PerformClick()
+	End Sub
+
+	''' <summary>Joins the parts in Merge.bat's order into the file that it names.</summary>
+	Private Function Merge() As String
+		Dim words = File.ReadAllText(Path.Combine(Folder, "Merge.bat")).Split(" "c)
+		Assert.Equal({"Copy", "/B"}, words.Take(2))
+		Dim joined = Path.Combine(Folder, "joined", words(3))
+		Directory.CreateDirectory(Path.GetDirectoryName(joined))
+		File.WriteAllBytes(joined, words(2).Split("+"c).SelectMany(Function(part) File.ReadAllBytes(Path.Combine(Folder, part))).ToArray())
+		Return joined
+	End Function
+
+	<Fact>
+	Public Sub SplittingWritesPartsOfTheChosenSizeAndTheirJoin()
+		Dim data(5 * MiB \ 2 - 1) As Byte
+		Call New Random(1).NextBytes(data)
+		File.WriteAllBytes(Path.Combine(Folder, "data.bin"), data)
+		Start()
+		SplitOn(Form.RadioButton3, True, Path.Combine(Folder, "data.bin"))
+		Assert.Equal({MiB, MiB, MiB \ 2}, {1, 2, 3}.Select(Function(i) CInt(New FileInfo(Path.Combine(Folder, "data" & i & ".bix")).Length)))
+		Assert.Equal("data.bin", Path.GetFileName(Merge()))
+		Assert.Equal(data, File.ReadAllBytes(Merge()))
+		Assert.Contains("・data3.bix", File.ReadAllText(Path.Combine(Folder, "説明書.txt")))
+	End Sub
+
+	<Fact>
+	Public Sub AFileSmallerThanAPartIsNamedAsMergeBatNamesIt()
+		Start()
+		SplitOn(Form.RadioButton3, True, MakeFile("note.txt"))
+		Assert.Equal("Copy /B note1.bix note.txt", File.ReadAllText(Path.Combine(Folder, "Merge.bat")))
+		Assert.Equal(File.ReadAllText(Path.Combine(Folder, "note.txt")), File.ReadAllText(Merge()))
+	End Sub
+
+	<Fact>
+	Public Sub NoSizeChosenWritesNothing()
+		Start()
+		SplitOn(Form.RadioButton3, False, MakeFile("note.txt"))
+		Assert.Equal({"ERROR"}, Boxes.Texts)
+		Assert.Equal({Path.Combine(Folder, "note.txt")}, Directory.GetFileSystemEntries(Folder))
+	End Sub
+
+	<Fact>
+	Public Sub CompressingAndSplittingAFolder()
+		MakeFile("tree/a.txt")
+		Start()
+		SplitOn(Form.RadioButton2, True, Path.Combine(Folder, "tree"))
+		Assert.Contains("a.txt", Listing(Merge()))
+		Assert.Contains("LZH形式", File.ReadAllText(Path.Combine(Folder, "説明書.txt")))
+		Assert.False(File.Exists(Path.Combine(Folder, "TempPress.lzh")))
+		Assert.Empty(Boxes.Texts)
+	End Sub
+
+	<Fact>
+	Public Sub CompressingAndSplittingSeveralItems()
+		MakeFile("tree/a.txt")
+		Start()
+		SplitOn(Form.RadioButton2, True, MakeFile("first.txt"), Path.Combine(Folder, "tree"))
+		Dim joined = Merge()
+		Assert.Equal("first.lzh", Path.GetFileName(joined))
+		Assert.Contains("first.txt", Listing(joined))
+		Assert.Contains("tree/a.txt", Listing(joined))
+		Assert.False(File.Exists(Path.Combine(Folder, "TempPress.lzh")))
+	End Sub
+End Class
