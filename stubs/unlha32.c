@@ -183,7 +183,7 @@ static int execute(char **words, int count)
             }
         else if (!strcmp(words[i], "-d1"))
             recursive = 1;
-    if (count < 1 || npaths < 2)
+    if (npaths < 2)
         return ERROR_COMMAND;
     if (paths[0][0] != '/' && getcwd(archive, sizeof archive))
         strcat(archive, "/");

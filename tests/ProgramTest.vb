@@ -28,10 +28,10 @@ Public MustInherit Class ProgramTest
 		DropOn(Form, paths)
 	End Sub
 
-	Protected Function MakeFile(ByVal name As String, Optional ByVal lines As Integer = 2000) As String
+	Protected Function MakeFile(ByVal name As String) As String
 		Dim file = Path.Combine(Folder, name)
 		Directory.CreateDirectory(Path.GetDirectoryName(file))
-		System.IO.File.WriteAllLines(file, Enumerable.Range(1, lines).Select(Function(i) "line " & i))
+		System.IO.File.WriteAllLines(file, Enumerable.Range(1, 2000).Select(Function(i) "line " & i))
 		Return file
 	End Function
 

@@ -30,8 +30,9 @@ Public Class SplitTests
 		Start()
 		SplitOn(Form.RadioButton3, True, Path.Combine(Folder, "data.bin"))
 		Assert.Equal({MiB, MiB, MiB \ 2}, {1, 2, 3}.Select(Function(i) CInt(New FileInfo(Path.Combine(Folder, "data" & i & ".bix")).Length)))
-		Assert.Equal("data.bin", Path.GetFileName(Merge()))
-		Assert.Equal(data, File.ReadAllBytes(Merge()))
+		Dim joined = Merge()
+		Assert.Equal("data.bin", Path.GetFileName(joined))
+		Assert.Equal(data, File.ReadAllBytes(joined))
 		Assert.Contains("・data3.bix", File.ReadAllText(Path.Combine(Folder, "説明書.txt")))
 	End Sub
 
@@ -69,8 +70,9 @@ Public Class SplitTests
 		SplitOn(Form.RadioButton2, True, MakeFile("first.txt"), Path.Combine(Folder, "tree"))
 		Dim joined = Merge()
 		Assert.Equal("first.lzh", Path.GetFileName(joined))
-		Assert.Contains("first.txt", Listing(joined))
-		Assert.Contains("tree/a.txt", Listing(joined))
+		Dim list = Listing(joined)
+		Assert.Contains("first.txt", list)
+		Assert.Contains("tree/a.txt", list)
 		Assert.False(File.Exists(Path.Combine(Folder, "TempPress.lzh")))
 	End Sub
 End Class
