@@ -222,13 +222,13 @@ Partial Friend Class Form1
 		If RadioButton2.Checked = True Then
 			
 			TmpFileName = System.Environment.CurrentDirectory & "\TempPress"
-			tmpCommand = "a -y1 " & LhaOption & """" & TmpFileName & ".lzh" & """" & " " & """" & DirName & """" & " " & MemberName
+			tmpCommand = "a -y1 " & LhaOption & """" & TmpFileName & ".lzh" & """" & " " & """" & DirName & """" & " " & """" & MemberName & """"
 			Call Lhacmp(tmpCommand, TmpFileName & ".lzh")
 			
 		Else
 			
 			TmpFileName = DelExt(FileName)
-			tmpCommand = "a -y1 " & LhaOption & """" & TmpFileName & ".lzh" & """" & " " & """" & DirName & """" & " " & MemberName
+			tmpCommand = "a -y1 " & LhaOption & """" & TmpFileName & ".lzh" & """" & " " & """" & DirName & """" & " " & """" & MemberName & """"
 			Call Lhacmp(tmpCommand, TmpFileName & ".lzh")
 			
 		End If
@@ -332,8 +332,8 @@ Partial Friend Class Form1
 				Call LhaCompressDir(FileName)
 			Else
 				' A result of 0 means the file is not an archive, so it is compressed. Otherwise
-				' it is extracted.
-				If UnlhaCheckArchive(FileName, 1) = 0 Then
+				' it is extracted, except in combined mode, which always compresses.
+				If RadioButton2.Checked = True Or UnlhaCheckArchive(FileName, 1) = 0 Then
 					Call LhaCompress(tmpFileName)
 				Else
 					Call LhaExtract(tmpFileName)
@@ -434,7 +434,7 @@ Partial Friend Class Form1
 		
 		' Only one chunk is held in memory at a time, but the buffer is the full chunk size, so
 		' the 700MB choice allocates about 690 MiB.
-		Reader = New System.IO.FileStream(SourceFile, System.IO.FileMode.Open)
+		Reader = New System.IO.FileStream(SourceFile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
 		err = 0
 		
 		' The size is chosen by matching the combo box's display text exactly; any other text
@@ -509,15 +509,15 @@ Partial Friend Class Form1
 		FileName = ""
 		
 		For Index = 1 To i
-			' This builds "name1.bix+name2.bix+...". Copy /B concatenates the parts in list order,
-			' so the order must follow the part index.
-			FileName = FileName & DestFileExt & Trim(Str(Index)) & ".bix+"
+			' This builds "name1.bix"+"name2.bix"+..., each name quoted. Copy /B concatenates the
+			' parts in list order, so the order must follow the part index.
+			FileName = FileName & """" & DestFileExt & Trim(Str(Index)) & ".bix""+"
 		Next 
 		
 		' This drops the trailing "+" left by the loop.
 		FileName = Mid(FileName, 1, Len(FileName) - 1)
 		
-		Print(1, "Copy /B " & FileName & " " & DestFileExt & GetExt(ZapsouceFile))
+		Print(1, "Copy /B " & FileName & " " & """" & DestFileExt & GetExt(ZapsouceFile) & """")
 		FileClose()
 		
 		

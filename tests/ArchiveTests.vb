@@ -14,6 +14,9 @@ Public Class ArchiveTests
 		RunOn(MakeFile("doc.txt"))
 		Assert.Contains("doc.txt", Listing(Path.Combine(Folder, "doc.lzh")))
 		Assert.False(Directory.Exists(Path.Combine(Folder, "doc")))
+		Form.MenuItem13.PerformClick()
+		RunOn(MakeFile("my doc.txt"))
+		Assert.Contains("my doc.txt", Listing(Path.Combine(Folder, "my doc.lzh")))
 		Assert.Empty(Boxes.Texts)
 	End Sub
 

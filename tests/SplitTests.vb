@@ -12,13 +12,13 @@ Public Class SplitTests
 		Form.Button1.PerformClick()
 	End Sub
 
-	''' <summary>Joins the parts in Merge.bat's order into the file that it names.</summary>
+	''' <summary>Joins the parts in Merge.bat's order into the file that it names, reading its words as cmd does.</summary>
 	Private Function Merge() As String
-		Dim words = File.ReadAllText(Path.Combine(Folder, "Merge.bat")).Split(" "c)
+		Dim words = Regex.Matches(File.ReadAllText(Path.Combine(Folder, "Merge.bat")), "(""[^""]*""|[^ ""])+").Cast(Of Match).Select(Function(word) word.Value).ToArray()
 		Assert.Equal({"Copy", "/B"}, words.Take(2))
-		Dim joined = Path.Combine(Folder, "joined", words(3))
+		Dim joined = Path.Combine(Folder, "joined", words(3).Trim(""""c))
 		Directory.CreateDirectory(Path.GetDirectoryName(joined))
-		File.WriteAllBytes(joined, words(2).Split("+"c).SelectMany(Function(part) File.ReadAllBytes(Path.Combine(Folder, part))).ToArray())
+		File.WriteAllBytes(joined, words(2).Split("+"c).SelectMany(Function(part) File.ReadAllBytes(Path.Combine(Folder, part.Trim(""""c)))).ToArray())
 		Return joined
 	End Function
 
@@ -37,10 +37,26 @@ Public Class SplitTests
 	End Sub
 
 	<Fact>
+	Public Sub ANameWithSpacesAndDotsThatIsOpenElsewhereIsSplitAndJoined()
+		Dim data(3 * MiB \ 2 - 1) As Byte
+		Call New Random(2).NextBytes(data)
+		Dim source = Path.Combine(Folder, "my data.v1.bin")
+		File.WriteAllBytes(source, data)
+		Start()
+		Using reader = File.OpenRead(source)
+			SplitOn(Form.RadioButton3, True, source)
+		End Using
+		Assert.Equal(MiB \ 2, New FileInfo(Path.Combine(Folder, "my data2.bix")).Length)
+		Dim joined = Merge()
+		Assert.Equal("my data.v1.bin", Path.GetFileName(joined))
+		Assert.Equal(data, File.ReadAllBytes(joined))
+	End Sub
+
+	<Fact>
 	Public Sub AFileSmallerThanAPartIsNamedAsMergeBatNamesIt()
 		Start()
 		SplitOn(Form.RadioButton3, True, MakeFile("note.txt"))
-		Assert.Equal("Copy /B note1.bix note.txt", File.ReadAllText(Path.Combine(Folder, "Merge.bat")))
+		Assert.Equal("Copy /B ""note1.bix"" ""note.txt""", File.ReadAllText(Path.Combine(Folder, "Merge.bat")))
 		Assert.Equal(File.ReadAllText(Path.Combine(Folder, "note.txt")), File.ReadAllText(Merge()))
 	End Sub
 
@@ -60,6 +76,18 @@ Public Class SplitTests
 		Assert.Contains("a.txt", Listing(Merge()))
 		Assert.Contains("LZH形式", File.ReadAllText(Path.Combine(Folder, "説明書.txt")))
 		Assert.False(File.Exists(Path.Combine(Folder, "TempPress.lzh")))
+		Assert.Empty(Boxes.Texts)
+	End Sub
+
+	<Fact>
+	Public Sub CompressingAndSplittingAnArchiveKeepsItWhole()
+		MakeFile("doc.txt")
+		Start()
+		SplitOn(Form.RadioButton1, False, Path.Combine(Folder, "doc.txt"))
+		Form.MenuItem13.PerformClick()
+		SplitOn(Form.RadioButton2, True, Path.Combine(Folder, "doc.lzh"))
+		Assert.Contains("doc.lzh", Listing(Merge()))
+		Assert.False(Directory.Exists(Path.Combine(Folder, "doc")))
 		Assert.Empty(Boxes.Texts)
 	End Sub
 
