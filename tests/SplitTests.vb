@@ -81,9 +81,8 @@ Public Class SplitTests
 
 	<Fact>
 	Public Sub CompressingAndSplittingAnArchiveKeepsItWhole()
-		MakeFile("doc.txt")
 		Start()
-		SplitOn(Form.RadioButton1, False, Path.Combine(Folder, "doc.txt"))
+		SplitOn(Form.RadioButton1, False, MakeFile("doc.txt"))
 		Form.MenuItem13.PerformClick()
 		SplitOn(Form.RadioButton2, True, Path.Combine(Folder, "doc.lzh"))
 		Assert.Contains("doc.lzh", Listing(Merge()))
