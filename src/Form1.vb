@@ -741,15 +741,11 @@ Partial Friend Class Form1
 		
 	End Sub
 	
-	''' <summary>
-	''' Each of the three handlers only calls RadioButtonProcess, so which radio event each one is
-	''' wired to makes no difference.
-	''' </summary>
-	Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
+	Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
 		Call RadioButtonProcess()
 	End Sub
 
-	Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
+	Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
 		Call RadioButtonProcess()
 	End Sub
 
