@@ -608,7 +608,6 @@ Partial Friend Class Form1
 		Dim DirName As String
 		Dim ArchiveName As String
 		Dim fileextention As String
-		Dim lpString1 As System.Windows.Forms.ListViewItem
 		Dim myType As Integer
 		
 		FileNames = e.Data.GetData("FileDrop", False)
@@ -626,10 +625,10 @@ Partial Friend Class Form1
 				myType = 1
 			End If
 			
-			lpString1 = New System.Windows.Forms.ListViewItem(myFileName, myType)
-			lpString1.SubItems.Add(DirName)
+			itmAdd = New System.Windows.Forms.ListViewItem(myFileName, myType)
+			itmAdd.SubItems.Add(DirName)
 			
-			ListView1.Items.Add(lpString1)
+			ListView1.Items.Add(itmAdd)
 			
 		Next 
 	End Sub
