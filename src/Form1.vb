@@ -639,15 +639,15 @@ Partial Friend Class Form1
 	End Sub
 	Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
 		
-		Dim itmAdd As New frmOption
+		Dim OptionForm As New frmOption
 		
-		itmAdd.Show()
+		OptionForm.Show()
 		
 	End Sub
 	
 	Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
-		Dim itmAdd As New frmVersion
-		itmAdd.Show()
+		Dim VersionForm As New frmVersion
+		VersionForm.Show()
 	End Sub
 	Private Sub MenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
 		Dim i As Integer
@@ -778,8 +778,8 @@ Partial Friend Class Form1
 	End Sub
 
 	Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
-		Dim itmAdd As New Resist
-		itmAdd.Show()
+		Dim ResistForm As New Resist
+		ResistForm.Show()
 	End Sub
 
 End Class
