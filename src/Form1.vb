@@ -425,7 +425,7 @@ Partial Friend Class Form1
 		Dim Contents() As Byte
 		
 		Dim Index As Integer
-		Dim retevances As Integer
+		Dim BytesRead As Integer
 		Dim outputText As String
 		
 		
@@ -483,7 +483,7 @@ Partial Friend Class Form1
 		For i = 1 To (FileSize \ FileSizeMax)
 			DestFile = DelExt(DestFile) : outputText = DestFile & Trim(Str(i)) & ".bix"
 			Writer = New System.IO.FileStream(outputText, System.IO.FileMode.Create)
-			retevances = Reader.Read(Contents, 0, FileSizeMax)
+			BytesRead = Reader.Read(Contents, 0, FileSizeMax)
 			' Each full part is exactly FileSizeMax bytes, because only the final part can be
 			' shorter.
 			Writer.Write(Contents, 0, UBound(Contents) + 1)
@@ -495,7 +495,7 @@ Partial Friend Class Form1
 		' as Merge.bat does even when the loop never ran.
 		outputText = DelExt(DestFile) & Trim(Str(i)) & ".bix"
 		Writer = New System.IO.FileStream(outputText, System.IO.FileMode.Create)
-		retevances = Reader.Read(Contents, 0, FileSize Mod FileSizeMax)
+		BytesRead = Reader.Read(Contents, 0, FileSize Mod FileSizeMax)
 		Writer.Write(Contents, 0, FileSize Mod FileSizeMax)
 		Writer.Close()
 		
