@@ -405,7 +405,7 @@ Partial Friend Class Form1
 		If CheckBox5.CheckState = System.Windows.Forms.CheckState.Checked Then End
 		
 	End Sub
-	Private Sub ZapMain(ByVal ZapsouceFile As String, ByVal ZapdestFile As String)
+	Private Sub ZapMain(ByVal ZapSourceFile As String, ByVal ZapDestFile As String)
 		
 		Dim i As Integer
 		Dim err As Integer
@@ -429,8 +429,8 @@ Partial Friend Class Form1
 		Dim outputText As String
 		
 		
-		SourceFile = ZapsouceFile
-		DestFile = ZapdestFile
+		SourceFile = ZapSourceFile
+		DestFile = ZapDestFile
 		
 		' Only one chunk is held in memory at a time, but the buffer is the full chunk size, so
 		' the 700MB choice allocates about 690 MiB.
@@ -517,7 +517,7 @@ Partial Friend Class Form1
 		' This drops the trailing "+" left by the loop.
 		FileName = Mid(FileName, 1, Len(FileName) - 1)
 		
-		Print(1, "Copy /B " & FileName & " " & """" & DestFileExt & GetExt(ZapsouceFile) & """")
+		Print(1, "Copy /B " & FileName & " " & """" & DestFileExt & GetExt(ZapSourceFile) & """")
 		FileClose()
 		
 		
@@ -554,12 +554,12 @@ Partial Friend Class Form1
 			PrintLine(Filenumber, "")
 			
 			PrintLine(Filenumber, "④結合処理によって、生成されたファイルを確認してください。")
-			PrintLine(Filenumber, "生成されるファイル名：" & DestFileExt & GetExt(ZapsouceFile))
+			PrintLine(Filenumber, "生成されるファイル名：" & DestFileExt & GetExt(ZapSourceFile))
 			
 			PrintLine(Filenumber, "")
 			
 			' The note is added only for an .lzh source, such as TempPress.lzh.
-			If UCase(GetExt(ZapsouceFile)) = ".LZH" Then
+			If UCase(GetExt(ZapSourceFile)) = ".LZH" Then
 				PrintLine(Filenumber, "ファイルはLZH形式で圧縮されていますのでLZH解凍ツールで解凍をおこなってください。")
 			End If
 			
