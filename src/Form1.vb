@@ -63,7 +63,7 @@ Partial Friend Class Form1
 		Dim Instdate As Date
 		Dim diff As Long
 		Dim FindModuleName As String
-		Dim FindModuleSize As String
+		Dim FindModuleFilePart As String
 		Dim FindModuleResult As Integer
 		
 		' A missing setting returns the default 0 as the string "0", which marks a first run.
@@ -91,10 +91,10 @@ Partial Friend Class Form1
 		' SearchPath fills a 255-character space-padded buffer and returns the path length, or 0
 		' when the DLL is not found.
 		FindModuleName = Space(255)
-		FindModuleSize = Space(255)
+		FindModuleFilePart = Space(255)
 		
 		bsl = Getpbsl(VB6.GetPath)
-		FindModuleResult = SearchPath(Nothing, "unlha32.dll", Nothing, 255, FindModuleName, FindModuleSize)
+		FindModuleResult = SearchPath(Nothing, "unlha32.dll", Nothing, 255, FindModuleName, FindModuleFilePart)
 		
 		If FindModuleResult = 0 Then
 			Call MsgBox("UNLHA32.DLLが見つかりません。" & vbCrLf & "UNLHA32.DLLをご存知ない方は、[ヘルプ]-[取り扱い説明書]をご確認ください。", MsgBoxStyle.Critical, "Error")
