@@ -517,7 +517,7 @@ Partial Friend Class Form1
 		' This drops the trailing "+" left by the loop.
 		FileName = Mid(FileName, 1, Len(FileName) - 1)
 		
-		Print(1, "Copy /B " & FileName & " " & """" & DestFileExt & GetExt(ZapSourceFile) & """")
+		Print(Filenumber, "Copy /B " & FileName & " " & """" & DestFileExt & GetExt(ZapSourceFile) & """")
 		FileClose()
 		
 		
