@@ -412,7 +412,7 @@ Partial Friend Class Form1
 		
 		Dim SourceFile As String
 		Dim DestFileBody As String
-		Dim DestFileExt As String
+		Dim DestFileLeaf As String
 		Dim DestFile As String
 		Dim DirPath As String
 		Dim Filenumber As Long
@@ -471,9 +471,9 @@ Partial Friend Class Form1
 		ReDim Contents(FileSizeMax - 1)
 		
 		
-		DirPath = GetDirectoryMemberSplit(DestFile, DestFileBody, DestFileExt)
+		DirPath = GetDirectoryMemberSplit(DestFile, DestFileBody, DestFileLeaf)
 		
-		DestFileExt = DelExt(DestFileExt)
+		DestFileLeaf = DelExt(DestFileLeaf)
 		
 		FileSize = Reader.Length
 		
@@ -511,13 +511,13 @@ Partial Friend Class Form1
 		For Index = 1 To i
 			' This builds "name1.bix"+"name2.bix"+..., each name quoted. Copy /B concatenates the
 			' parts in list order, so the order must follow the part index.
-			FileName = FileName & """" & DestFileExt & Trim(Str(Index)) & ".bix""+"
+			FileName = FileName & """" & DestFileLeaf & Trim(Str(Index)) & ".bix""+"
 		Next 
 		
 		' This drops the trailing "+" left by the loop.
 		FileName = Mid(FileName, 1, Len(FileName) - 1)
 		
-		Print(Filenumber, "Copy /B " & FileName & " " & """" & DestFileExt & GetExt(ZapSourceFile) & """")
+		Print(Filenumber, "Copy /B " & FileName & " " & """" & DestFileLeaf & GetExt(ZapSourceFile) & """")
 		FileClose()
 		
 		
@@ -540,7 +540,7 @@ Partial Friend Class Form1
 			PrintLine(Filenumber, "・Merge.bat")
 			
 			For Index = 1 To i
-				Print(Filenumber, "・" & DestFileExt & Trim(Str(Index)) & ".bix" & vbCrLf)
+				Print(Filenumber, "・" & DestFileLeaf & Trim(Str(Index)) & ".bix" & vbCrLf)
 			Next 
 			
 			PrintLine(Filenumber, "")
@@ -554,7 +554,7 @@ Partial Friend Class Form1
 			PrintLine(Filenumber, "")
 			
 			PrintLine(Filenumber, "④結合処理によって、生成されたファイルを確認してください。")
-			PrintLine(Filenumber, "生成されるファイル名：" & DestFileExt & GetExt(ZapSourceFile))
+			PrintLine(Filenumber, "生成されるファイル名：" & DestFileLeaf & GetExt(ZapSourceFile))
 			
 			PrintLine(Filenumber, "")
 			
@@ -583,7 +583,7 @@ Partial Friend Class Form1
 			PrintLine(Filenumber, "・Merge.bat")
 			
 			For Index = 1 To i
-				Print(Filenumber, "・" & DestFileExt & Trim(Str(Index)) & ".bix" & vbCrLf)
+				Print(Filenumber, "・" & DestFileLeaf & Trim(Str(Index)) & ".bix" & vbCrLf)
 			Next 
 			
 			FileClose()
